@@ -46,7 +46,7 @@ Partial Public Class frmMain
         ' The Clarity form is created only once. Clicking the home panel again restarts meters but
         ' does not open a second form.
         If _frmClarity Is Nothing Then
-            _frmClarity = New frmPixelPower
+            _frmClarity = New frmTCPverso
             _frmClarity.Show()
         End If
 

@@ -14,7 +14,7 @@ Partial Public Class frmMain
     ''' them before then throw.
     ''' </summary>
     Private _frmTCP As frmTCP
-    Private _frmClarity As frmPixelPower
+    Private _frmClarity As frmTCPverso
 
     ''' <summary>
     ''' Both bounds start at 0, so they give no usable range until they are assigned.
