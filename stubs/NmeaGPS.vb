@@ -26,7 +26,11 @@ Namespace Global.kmt
         Public Sub StartLaser()
             StopLaser()
             _context = If(SynchronizationContext.Current, New SynchronizationContext())
-            _stream = New FileStream(_sPort, FileMode.Open, FileAccess.Read)
+            Try
+                _stream = New FileStream(_sPort, FileMode.Open, FileAccess.Read)
+            Catch ex As IOException
+                Return ' No such port: the meter gets no readings and times out.
+            End Try
             Dim reader As New StreamReader(_stream)
             Dim thread As New Thread(Sub() ReadLines(reader)) With {.IsBackground = True}
             thread.Start()

@@ -22,6 +22,7 @@ Namespace Global
         Public Function GetBearing(dE1 As Double, dN1 As Double, dE2 As Double, dN2 As Double) As Double
             Dim dBrg As Double = Math.Atan2(dE2 - dE1, dN2 - dN1)
             If dBrg < 0 Then dBrg += 2 * Math.PI
+            If dBrg >= 2 * Math.PI Then dBrg -= 2 * Math.PI
             Return dBrg
         End Function
 

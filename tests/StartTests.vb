@@ -1,4 +1,5 @@
 Public Class StartTests
+    Inherits FormTest
 
     <Fact>
     Public Sub LoadRestoresStoredSettings()
