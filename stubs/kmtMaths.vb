@@ -4,8 +4,12 @@ Namespace Global
 
     Public Module kmtMaths
 
+        ''' <summary>The angle is first taken into -180 to 180, so 350 and 10 give sines that cancel exactly.</summary>
         Public Function asRads(dDegs As Double) As Double
-            Return dDegs * Math.PI / 180
+            Dim d As Double = dDegs Mod 360
+            If d > 180 Then d -= 360
+            If d <= -180 Then d += 360
+            Return d * Math.PI / 180
         End Function
 
         Public Function asDegs(dRads As Double) As Double

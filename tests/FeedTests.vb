@@ -3,18 +3,9 @@ Public Class FeedTests
 
     Private ReadOnly _sFolder As String = NewFolder()
 
-    Private Function StartFeeds(ParamArray settings() As String) As evneLix.frmMain
-        Dim common() As String = {"WINDXML", _sFolder & "\Wind.xml", "DEVICESCHKCELLIMAGES", "0", "READFOLDER", "", "WRITEFOLDER", "",
-                                  "INTERVAL", "1", "WINDMSTXML", "", "WINDSKYXML", "", "WINDSPEEDSUFFIX", "", "WINDDIRSUFFIX", ""}
-        For i As Integer = 1 To 12
-            common = common.Concat({"WINDMETER" & i & "PORT", "", "BOOST" & i, "", "WINDMINSPEEDTOREPORT" & i, "", "WINDMAXSPEEDTOREPORT" & i, "", "WINDDIRADJUST" & i, ""}).ToArray()
-        Next
-        Return StartMain(common.Concat(settings).ToArray())
-    End Function
-
     <Fact>
     Public Sub TimerWritesThePinPointFeedAndTheMstAndSkyFeeds()
-        Dim frm = StartFeeds("WINDMETER1PORT", "COM77", "WINDMETER2PORT", "COM78", "WINDMETER3PORT", "COM79", "WINDSPEEDSUFFIX", "mph",
+        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM77", "WINDMETER2PORT", "COM78", "WINDMETER3PORT", "COM79", "WINDSPEEDSUFFIX", "mph",
                              "WINDMSTXML", _sFolder & "\mst.xml", "WINDSKYXML", _sFolder & "\missing\sky.xml")
         frm.cboDevices.SelectedIndex = 1
         frm.SingleMeter1.txtLocationDesc.Text = "Tee 1"
@@ -38,7 +29,7 @@ Public Class FeedTests
 
     <Fact>
     Public Sub StatusLightsShowEachMetersLastColour()
-        Dim frm = StartFeeds()
+        Dim frm = StartClean(_sFolder)
         Feed(frm.SingleMeter2, ">Q,90,5,P,Chk,Chk")
         Dim lights() As Color = CType(GetPrivate(frm, "_iStatusLights"), Color())
         Assert.Equal(Color.Green, lights(2))
@@ -53,7 +44,7 @@ Public Class FeedTests
 
     <Fact>
     Public Sub MeterKeepsMinuteInstantAndHourLogsAndRestoresItsMaximum()
-        Dim frm = StartFeeds("WINDMETER1PORT", "COM77")
+        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM77")
         Dim meter = frm.SingleMeter1
         Dim sLogs As String = _sFolder & "/DailyLogs/WIND1-" & kmtUtils.ShortReadableDate(Date.Now)
         Feed(meter, ">Q,350,10,P,Chk,Chk")
@@ -75,7 +66,7 @@ Public Class FeedTests
         Assert.EndsWith("," & Date.Now.Hour & ",14,14", File.ReadAllLines(sLogs & "-Hour.TXT").Last())
         frm.Close()
 
-        Assert.Equal("14", StartFeeds().SingleMeter1.lblMaxSpd.Text)
+        Assert.Equal("14", StartClean(_sFolder).SingleMeter1.lblMaxSpd.Text)
     End Sub
 
 End Class

@@ -20,6 +20,16 @@ Public Module Helpers
         Return frm
     End Function
 
+    ''' <summary>Starts the main window with every meter cleared and its feed in sFolder.</summary>
+    Public Function StartClean(sFolder As String, ParamArray settings() As String) As evneLix.frmMain
+        Dim common() As String = {"WINDXML", sFolder & "\Wind.xml", "DEVICESCHKCELLIMAGES", "0", "READFOLDER", "", "WRITEFOLDER", "",
+                                  "TIMEOUTALERT", "10", "INTERVAL", "1", "WINDMSTXML", "", "WINDSKYXML", "", "WINDSPEEDSUFFIX", "", "WINDDIRSUFFIX", ""}
+        For i As Integer = 1 To 12
+            common = common.Concat({"WINDMETER" & i & "PORT", "", "BOOST" & i, "", "WINDMINSPEEDTOREPORT" & i, "", "WINDMAXSPEEDTOREPORT" & i, "", "WINDDIRADJUST" & i, ""}).ToArray()
+        Next
+        Return StartMain(common.Concat(settings).ToArray())
+    End Function
+
     ''' <summary>Lets the window handle its events for a while.</summary>
     Public Sub Pump(dSecs As Double)
         kmtUtils.pauseForSecs(dSecs)

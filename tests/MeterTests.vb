@@ -3,22 +3,13 @@ Public Class MeterTests
 
     Private ReadOnly _sFolder As String = NewFolder()
 
-    Private Function StartMeters(ParamArray settings() As String) As evneLix.frmMain
-        Dim common() As String = {"WINDXML", _sFolder & "\Wind.xml", "DEVICESCHKCELLIMAGES", "0", "READFOLDER", "", "WRITEFOLDER", "",
-                                  "TIMEOUTALERT", "10", "INTERVAL", "1", "WINDMSTXML", "", "WINDSKYXML", ""}
-        For i As Integer = 1 To 12
-            common = common.Concat({"WINDMETER" & i & "PORT", "", "BOOST" & i, "", "WINDMINSPEEDTOREPORT" & i, "", "WINDMAXSPEEDTOREPORT" & i, "", "WINDDIRADJUST" & i, ""}).ToArray()
-        Next
-        Return StartMain(common.Concat(settings).ToArray())
-    End Function
-
     Private Shared Function Light(frm As evneLix.frmMain, iMeter As Integer) As Color
         Return CType(GetPrivate(frm, "_iStatusLights"), Color())(iMeter)
     End Function
 
     <Fact>
     Public Sub DeviceCountShowsMetersAndStartStopsThem()
-        Dim frm = StartMeters("WINDMETER1PORT", "COM77", "WINDMETER2PORT", "COM78", "WINDMETER3PORT", "COM79")
+        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM77", "WINDMETER2PORT", "COM78", "WINDMETER3PORT", "COM79")
         frm.cboDevices.SelectedIndex = 1
         Assert.True(frm.SingleMeter2.Visible)
         Assert.False(frm.SingleMeter3.Visible)
@@ -48,7 +39,7 @@ Public Class MeterTests
         Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=COM3 pty,raw,echo=0,link=COM3-meter")
         Try
             Assert.True(WaitFor(Function() File.Exists("COM3") And File.Exists("COM3-meter"), 5))
-            Dim frm = StartMeters("WINDMETER1PORT", "COM3")
+            Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM3")
             CallPrivate(frm, "panelHome_Click", frm, EventArgs.Empty)
             Using port As New FileStream("COM3-meter", FileMode.Open, FileAccess.Write)
                 Dim bytes() As Byte = Text.Encoding.ASCII.GetBytes(">Q,358,12.0,P,Chk,Chk" & vbLf)
@@ -65,7 +56,7 @@ Public Class MeterTests
 
     <Fact>
     Public Sub SentencesInEachUnitAndFormBecomeMph()
-        Dim meter = StartMeters().SingleMeter1
+        Dim meter = StartClean(_sFolder).SingleMeter1
         Dim cases = {(">Q,90,10,M,Chk,Chk", "22"), (">Q,90,10,N,Chk,Chk", "12"), (">Q,90,36,K,Chk,Chk", "22"),
                      (">Q,90,1000,F,Chk,Chk", "11"), (">Q,90,12,P,Chk,Chk", "12")}
         For Each c In cases
@@ -87,7 +78,7 @@ Public Class MeterTests
 
     <Fact>
     Public Sub BoostClampsAndDirectionAdjustApply()
-        Dim meter = StartMeters().SingleMeter1
+        Dim meter = StartClean(_sFolder).SingleMeter1
         meter.txtBoost.Text = "2"
         Feed(meter, ">Q,350,12,P,Chk,Chk")
         Assert.Equal("12", meter.lblSpeed.Text)
@@ -115,7 +106,7 @@ Public Class MeterTests
 
     <Fact>
     Public Sub NoReadingPastTheTimeoutFlashesRedAndAReadingTurnsItGreen()
-        Dim frm = StartMeters("WINDMETER1PORT", "COM77", "TIMEOUTALERT", "1")
+        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM77", "TIMEOUTALERT", "1")
         Dim meter = frm.SingleMeter1
         CallPrivate(frm, "panelHome_Click", frm, EventArgs.Empty)
         Assert.True(WaitFor(Function() meter.lblAge.Text = "1sec(s)" And meter.BackColor = Color.Red, 5))
@@ -130,13 +121,13 @@ Public Class MeterTests
     Public Sub ReadFolderIsPolledAndWriteFolderGetsEverySentence()
         Directory.CreateDirectory(_sFolder & "/in")
         File.WriteAllText(_sFolder & "/in/PORT3.TXT", ">Q,120,9,P,Chk,Chk")
-        Dim frm = StartMeters("WINDMETER1PORT", "COM3", "READFOLDER", _sFolder & "\in")
+        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM3", "READFOLDER", _sFolder & "\in")
         CallPrivate(frm, "panelHome_Click", frm, EventArgs.Empty)
         Assert.True(WaitFor(Function() frm.SingleMeter1.lblSpeed.Text = "9", 3))
         Assert.Equal("120", frm.SingleMeter1.lblDir.Text)
         frm.Close()
 
-        Dim frm2 = StartMeters("WINDMETER1PORT", "COM3", "WRITEFOLDER", _sFolder & "\out")
+        Dim frm2 = StartClean(_sFolder, "WINDMETER1PORT", "COM3", "WRITEFOLDER", _sFolder & "\out")
         Feed(frm2.SingleMeter1, "not understood")
         Assert.Equal("not understood", File.ReadAllText(_sFolder & "/out/PORT3.TXT"))
         Feed(frm2.SingleMeter1, ">Q,1,2,P,Chk,Chk")
@@ -145,7 +136,7 @@ Public Class MeterTests
 
     <Fact>
     Public Sub TestLinkFeedsSteppedTestSentences()
-        Dim meter = StartMeters().SingleMeter5
+        Dim meter = StartClean(_sFolder).SingleMeter5
         CallPrivate(meter, "lnkTest_LinkClicked", meter, Nothing)
         Assert.Equal("3", meter.lblSpeed.Text)
         CallPrivate(meter, "lnkTest_LinkClicked", meter, Nothing)
@@ -155,7 +146,7 @@ Public Class MeterTests
 
     <Fact>
     Public Sub BackupSourceAveragesTwoMetersInYellow()
-        Dim frm = StartMeters("BACKUPSOURCE1", "")
+        Dim frm = StartClean(_sFolder, "BACKUPSOURCE1", "")
         Dim meter = frm.SingleMeter1
         Using dialogs As New DialogAnswerer("2;3")
             CallPrivate(meter, "lnkFallBack_LinkClicked", meter, Nothing)
