@@ -27,9 +27,9 @@ Namespace Global
         End Function
 
         Public Function GetConfigSetting(sKey As String) As String
-            Dim sValue As String = ""
-            Settings().TryGetValue(sKey, sValue)
-            Return sValue
+            Dim sValue As String = Nothing
+            If Settings().TryGetValue(sKey, sValue) Then Return sValue
+            Return ""
         End Function
 
         Public Sub SetConfigSetting(sKey As String, sValue As String)

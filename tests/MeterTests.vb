@@ -47,7 +47,7 @@ Public Class MeterTests
             End Using
             Assert.True(WaitFor(Function() frm.SingleMeter1.lblSpeed.Text = "12", 5))
             Assert.Equal("358", frm.SingleMeter1.lblDir.Text)
-            Assert.Equal(Color.Green, Light(frm, 1))
+            Assert.True(WaitFor(Function() Light(frm, 1) = Color.Green, 3))
         Finally
             socat.Kill()
             Environment.CurrentDirectory = sOldDir
