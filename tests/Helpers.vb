@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Starts the main window the way the program does, with its settings stored beforehand.</summary>
+''' <summary>Starts and drives the main window the way the program does.</summary>
 Public Module Helpers
 
     Public Function NewFolder() As String
