@@ -33,6 +33,9 @@ Public Class frmTCP
     Public Sub StartListening()
         Dim nPort As Integer = ToInt(txtPort.Text)
 
+        ' A session already listening is ended first, so its port is free for the new listener.
+        TimerCheck.Enabled = False
+        CLosedownSession()
         _tcpListener = New TcpListener(nPort)
         _tcpListener.Start()
         txtTraffic.Text = ""
@@ -94,8 +97,8 @@ Public Class frmTCP
         nStart += 1
         Dim nEnd As Integer = -1
         ' A Data value holds an array with commas, so it runs to the end of the piece. For
-        ' example, "Data":[12,270 gives [12,270, which becomes 12,270 once the quotes and [ are
-        ' stripped.
+        ' example, "Data":[12,270] gives [12,270], which becomes 12,270 once the quotes and
+        ' brackets are stripped.
         If sField.Contains("Data") Then
             nEnd = sJSON.Length
         Else
@@ -130,6 +133,7 @@ Public Class frmTCP
             If nEnd < 0 Then Exit Sub
             txtTraffic.Text = ""
             sJson = _sBuffer.Substring(nStart, nEnd - nStart)
+            _sBuffer = _sBuffer.Substring(nEnd + "]}]}}".Length)
         ElseIf nType = 2 Then
             Dim nStart As Integer = _sBuffer.IndexOf("{""WData""")
             If nStart < 0 Then Exit Sub
@@ -137,13 +141,13 @@ Public Class frmTCP
             If nEnd < 0 Then Exit Sub
             txtTraffic.Text = ""
             sJson = _sBuffer.Substring(nStart, nEnd - nStart)
+            _sBuffer = _sBuffer.Substring(nEnd + "LiveWind""}".Length)
         Else
             Exit Sub
         End If
 
-        ' The buffer is cleared only once a complete message has been cut out. Any partial message
-        ' keeps growing across ticks.
-        _sBuffer = ""
+        ' The buffer keeps only what follows a complete message once it has been cut out, so a
+        ' partial message keeps growing across ticks.
 
         ' Each piece ends at a closing brace, so it holds one reading's fields and IndexOf finds
         ' that reading's HoleId, LocId and Data.
@@ -162,7 +166,7 @@ Public Class frmTCP
             If _sReqLoc = "*" Or _sReqLoc = sReq Then bAdd = True
 
             If (sHead <> "" And sData <> "") And bAdd Then
-                sData = sData.Replace("[", "")
+                sData = sData.Replace("[", "").Replace("]", "")
 
                 Dim sRec As String = sHead & "-" & sReq & "," & getCSVField(0, sData, ",") & "," & getCSVField(1, sData, ",")
                 sList.Add(sRec)
@@ -177,7 +181,9 @@ Public Class frmTCP
             ' VB array bounds are upper indexes, so this holds ReceiveBufferSize + 1 bytes.
             Dim aRec(_tcpClient.ReceiveBufferSize) As Byte
 
-            Dim nRead As Integer = _networkStream.Read(aRec, 0, _tcpClient.ReceiveBufferSize)
+            ' Only what has arrived is read, so a client that sends nothing leaves the window free.
+            Dim nRead As Integer = 0
+            If _networkStream.DataAvailable Then nRead = _networkStream.Read(aRec, 0, _tcpClient.ReceiveBufferSize)
             sReceive = Encoding.ASCII.GetString(aRec, 0, nRead)
 
             _sBuffer &= sReceive
