@@ -51,6 +51,8 @@ Public Class frmTCPverso
     Private Function OpenTCPPort()
         Dim iReq As Integer = 0
         Dim i As Integer = 0
+        ' Connections still open from an earlier Open are closed first.
+        Button1_Click(Nothing, Nothing)
         Try
             iReq = 1
             Dim iPort As Integer = ToInt(txtPort.Text)
@@ -60,16 +62,15 @@ Public Class frmTCPverso
             i += 1
             iReq = 2
             If txtPort2.Text.Contains(":") Then
-                ' Only the host before the first colon is used; the extra connection reuses the
-                ' main port number, and a box without a colon is skipped.
-                _tcpClient2 = New TcpClient(getCSVField(0, txtPort2.Text, ":"), iPort)
+                ' The box holds host:port, and a box without a colon is skipped.
+                _tcpClient2 = New TcpClient(getCSVField(0, txtPort2.Text, ":"), ToInt(getCSVField(1, txtPort2.Text, ":")))
                 _networkStream2 = _tcpClient2.GetStream()
                 i += 1
             End If
 
             iReq = 3
             If txtPort3.Text.Contains(":") Then
-                _tcpClient3 = New TcpClient(getCSVField(0, txtPort3.Text, ":"), iPort)
+                _tcpClient3 = New TcpClient(getCSVField(0, txtPort3.Text, ":"), ToInt(getCSVField(1, txtPort3.Text, ":")))
                 _networkStream3 = _tcpClient3.GetStream()
                 i += 1
             End If
@@ -112,6 +113,9 @@ Public Class frmTCPverso
             If Not _tcpClient2 Is Nothing Then _networkStream2.Write(buffer, 0, buffer.Length)
             If Not _tcpClient3 Is Nothing Then _networkStream3.Write(buffer, 0, buffer.Length)
         Catch ex As Exception
+            ' The failure is logged, and the connections are closed so the next send reopens them.
+            txtTraffic.Text &= "Send FAILED " & ex.Message & Environment.NewLine
+            Button1_Click(Nothing, Nothing)
             Return False
         End Try
         Return True

@@ -6,6 +6,7 @@ Public Class ClarityTests
 
     Private ReadOnly _sFolder As String = NewFolder()
     Private ReadOnly _listener As New TcpListener(IPAddress.Loopback, 0)
+    Private ReadOnly _extraListener As New TcpListener(IPAddress.Loopback, 0)
 
     Private Shared Function Received(client As TcpClient) As String
         Pump(0.3)
@@ -13,6 +14,11 @@ Public Class ClarityTests
         Dim bytes(client.Available - 1) As Byte
         client.GetStream().Read(bytes, 0, bytes.Length)
         Return Text.Encoding.ASCII.GetString(bytes)
+    End Function
+
+    Private Shared Function Accept(listener As TcpListener) As TcpClient
+        Assert.True(WaitFor(Function() listener.Pending(), 2))
+        Return listener.AcceptTcpClient()
     End Function
 
     Private Function StartClarity(ParamArray settings() As String) As evneLix.frmMain
@@ -50,24 +56,43 @@ Public Class ClarityTests
 
     <Fact>
     Public Sub ClarityFormOpensSendsEndsAndClears()
-        StartClarity()
+        StartClarity().chkClarityEnabled.Checked = False
         Dim clarity = Application.OpenForms.OfType(Of evneLix.frmTCPverso)().Single()
-        clarity.txtPort2.Text = "127.0.0.1:1"
+        _extraListener.Start()
+        Dim sExtra As String = "127.0.0.1:" & CType(_extraListener.LocalEndpoint, IPEndPoint).Port
+        clarity.txtPort2.Text = sExtra
         CallPrivate(clarity, "txtPort2_LostFocus", clarity, EventArgs.Empty)
-        Assert.Equal("127.0.0.1:1", kmtUtils.GetConfigSetting("TCPPORT2"))
+        Assert.Equal(sExtra, kmtUtils.GetConfigSetting("TCPPORT2"))
+        clarity.txtPort3.Text = sExtra
         CallPrivate(clarity, "btnOpen_Click", clarity, EventArgs.Empty)
-        Assert.StartsWith("2 Ports Open", clarity.txtTraffic.Text)
-        Using first As TcpClient = _listener.AcceptTcpClient(), second As TcpClient = _listener.AcceptTcpClient()
+        Assert.StartsWith("3 Ports Open", clarity.txtTraffic.Text)
+        Using first As TcpClient = Accept(_listener), second As TcpClient = Accept(_extraListener), third As TcpClient = Accept(_extraListener)
             clarity.txtVar.Text = "5"
             clarity.txtVal.Text = "abc"
             CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
             Assert.Equal("GV5=abc" & Environment.NewLine, Received(first))
             Assert.Equal("GV5=abc" & Environment.NewLine, Received(second))
+            Assert.Equal("GV5=abc" & Environment.NewLine, Received(third))
 
-            CallPrivate(clarity, "Button1_Click", clarity, EventArgs.Empty)
-            Pump(0.2)
-            Assert.Equal(0, first.GetStream().Read(New Byte(9) {}, 0, 10))
+            ' Clarity closes the connection: the failed send is shown and the next send opens it again.
+            first.Close()
+            For Each sVal As String In {"a", "b"}
+                clarity.txtVal.Text = sVal
+                CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
+                Pump(0.2)
+            Next
+            Assert.Contains("Send FAILED", clarity.txtTraffic.Text)
+            clarity.txtVal.Text = "c"
+            CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
+            Using again As TcpClient = Accept(_listener)
+                Assert.Equal("GV5=c" & Environment.NewLine, Received(again))
+
+                CallPrivate(clarity, "Button1_Click", clarity, EventArgs.Empty)
+                Pump(0.2)
+                Assert.Equal(0, again.GetStream().Read(New Byte(9) {}, 0, 10))
+            End Using
         End Using
+        _extraListener.Stop()
         CallPrivate(clarity, "Button2_Click_1", clarity, EventArgs.Empty)
         Assert.Equal("", clarity.txtTraffic.Text)
 
