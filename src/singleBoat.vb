@@ -39,6 +39,7 @@ Public Class singleBoat
     Private _iLastReportedHour As Integer = -1
     Private _dMinuteMinSpeed As Double = 0
     Private _dMinuteMaxSpeed As Double = 0
+    Private _dtLastComRead As DateTime
     Private Sub lblLocation_Click(sender As System.Object, e As System.EventArgs)
 
     End Sub
@@ -215,8 +216,10 @@ Public Class singleBoat
 
     Private Sub AddToHistory(dSpeed As Double, dBrg As Double)
         Static iLastAddedMinute As Integer = -1
+        Static dtLastAdded As DateTime
         ' The flush happens on the first reading of a new minute, and it stamps the line with the
-        ' current hour and minute. Samples taken during 14:05 are therefore written as "14,6,...".
+        ' hour and minute of the last sample it averages. Samples taken during 14:05 are therefore
+        ' written as "14,5,...".
         If iLastAddedMinute <> DateTime.Now.Minute Then
             If _iAvSpeedCount > 0 Then
                 If _sLogFolder <> "" Then
@@ -227,7 +230,7 @@ Public Class singleBoat
                     ' The bearing is averaged as unit vectors rather than as plain numbers, so 350
                     ' and 10 average to 0, not 180.
                     Dim dAvBrg As Double = kmtMaths.asDegs(kmtMaths.GetBearing(0, 0, _dAvTotalE, _dAvTotalN))
-                    Dim sData As String = DateTime.Now.Hour & "," & DateTime.Now.Minute & "," & _iAvSpeedCount & "," & _dAvTotalSpeed.ToString("0.00") & "," & dAvBrg.ToString("0") & "," & _dMinuteMinSpeed.ToString("0.0") & "," & _dMinuteMaxSpeed.ToString("0.0")
+                    Dim sData As String = dtLastAdded.Hour & "," & dtLastAdded.Minute & "," & _iAvSpeedCount & "," & _dAvTotalSpeed.ToString("0.00") & "," & dAvBrg.ToString("0") & "," & _dMinuteMinSpeed.ToString("0.0") & "," & _dMinuteMaxSpeed.ToString("0.0")
                     kmtUtils.AppendToFile(sFile, sData)
 
                 End If
@@ -248,6 +251,7 @@ Public Class singleBoat
         _dAvTotalSpeed += dSpeed
         _dAvTotalE += dE
         _dAvTotalN += dN
+        dtLastAdded = DateTime.Now
 
         If dSpeed > 0 Then
             ' Zero speeds are ignored, and a value of 0 here means no value has been set yet this
@@ -274,6 +278,8 @@ Public Class singleBoat
         End If
         Dim dSpeed As Double = kmtUtils.ToDouble(sSpeed)
 
+        ' The maximum is kept per day, so a day with no max file yet starts again from 0.
+        If Not File.Exists(mkLogFileName().Replace(".TXT", "max.TXT")) Then _dMaxSpeed = 0
         If dSpeed > _dMaxSpeed Then
             _dMaxSpeed = dSpeed
             lblMaxSpd.Text = _dMaxSpeed.ToString("0")
@@ -299,7 +305,8 @@ Public Class singleBoat
         Dim sBigFile As String = mkLogFileNameHourLimits()
         ' Each hour's figures are updated before this hour-change check, so the first reading of a
         ' new hour still counts towards the hour being closed. If no positive speed arrived in
-        ' that hour, the 1000 starting value is written as its minimum.
+        ' that hour, its minimum is written as 0.
+        If _dHrMinSpeed = 1000 Then _dHrMinSpeed = 0
         Dim sBigData As String = kmtUtils.StandardDate(DateTime.Now, False) & "," & _iLastReportedHour &
             "," & DateTime.Now.Hour & "," & _dHrMinSpeed & "," & _dHrMaxSpeed
         kmtUtils.AppendToFile(sBigFile, sBigData)
@@ -813,6 +820,7 @@ Public Class singleBoat
                 If chkBoost.Checked Then dSpeed += kmtUtils.ToDouble(txtBoost.Text)
                 If dSpeed < _dMinReportedSpeed Then dSpeed = _dMinReportedSpeed
                 If dSpeed > _dMaxReportedSpeed And _dMaxReportedSpeed > 0 Then dSpeed = _dMaxReportedSpeed
+                dBrg += _dDirAdjust
                 If Not chkBackupEnabled.Checked Then 'if not backing up from elsewhere
                     ProcessNewMeasurment(dSpeed, dBrg, dRawSpeed)
                     RaiseEvent eStatusChange(_iBoat, Color.Green)
@@ -828,6 +836,9 @@ Public Class singleBoat
 
     Private Sub TimerComRead_Tick(sender As System.Object, e As System.EventArgs) Handles TimerComRead.Tick
         Dim sFile As String = _sReadComDataFolder & "\" & txtPort.Text.ToUpper().Replace("COM", "PORT") & ".TXT"
+        ' A file that has not been written again since the last read holds no new sentence.
+        If File.GetLastWriteTime(sFile) = _dtLastComRead Then Exit Sub
+        _dtLastComRead = File.GetLastWriteTime(sFile)
         Dim sNMEA As String = kmtUtils.ReadCompleteFile(sFile)
         If sNMEA <> "" Then NMEA_eNMEAonLaser(sNMEA)
     End Sub

@@ -66,7 +66,13 @@ Public Class FeedTests
         Assert.EndsWith("," & Date.Now.Hour & ",14,14", File.ReadAllLines(sLogs & "-Hour.TXT").Last())
         frm.Close()
 
-        Assert.Equal("14", StartClean(_sFolder).SingleMeter1.lblMaxSpd.Text)
+        Dim frm2 = StartClean(_sFolder, "WINDMETER1PORT", "COM77")
+        Assert.Equal("14", frm2.SingleMeter1.lblMaxSpd.Text)
+        ' Past midnight the new day has no max file yet, so its maximum starts again.
+        File.Delete(sLogs & "max.TXT")
+        Feed(frm2.SingleMeter1, ">Q,10,9,P,Chk,Chk")
+        frm2.RefreshXML(1)
+        Assert.Equal("9", File.ReadAllText(sLogs & "max.TXT"))
     End Sub
 
 End Class

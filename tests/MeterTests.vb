@@ -120,11 +120,17 @@ Public Class MeterTests
     <Fact>
     Public Sub ReadFolderIsPolledAndWriteFolderGetsEverySentence()
         Directory.CreateDirectory(_sFolder & "/in")
-        File.WriteAllText(_sFolder & "/in/PORT3.TXT", ">Q,120,9,P,Chk,Chk")
-        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM3", "READFOLDER", _sFolder & "\in")
+        Dim frm = StartClean(_sFolder, "WINDMETER1PORT", "COM3", "READFOLDER", _sFolder & "\in", "TIMEOUTALERT", "1")
         CallPrivate(frm, "panelHome_Click", frm, EventArgs.Empty)
+        File.WriteAllText(_sFolder & "/in/PORT3.TXT", ">Q,120,9,P,Chk,Chk")
         Assert.True(WaitFor(Function() frm.SingleMeter1.lblSpeed.Text = "9", 3))
         Assert.Equal("120", frm.SingleMeter1.lblDir.Text)
+        ' A file that is not written again is no new reading, so once the start-up flash is over
+        ' the meter times out.
+        Assert.True(WaitFor(Function() Not frm.SingleMeter1.TimerFlash.Enabled, 3))
+        Assert.True(WaitFor(Function() frm.SingleMeter1.BackColor = Color.Red, 5))
+        File.WriteAllText(_sFolder & "/in/PORT3.TXT", ">Q,130,11,P,Chk,Chk")
+        Assert.True(WaitFor(Function() frm.SingleMeter1.lblSpeed.Text = "11", 3))
         frm.Close()
 
         Dim frm2 = StartClean(_sFolder, "WINDMETER1PORT", "COM3", "WRITEFOLDER", _sFolder & "\out")
