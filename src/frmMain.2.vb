@@ -468,8 +468,9 @@ Partial Public Class frmMain
         If File.Exists("C:\temp\pinpoint\WindAssets\All Bars.png") And _bOutputOriginalGraphic Then
 
             Dim bmpOut As New Bitmap("C:\temp\pinpoint\WindAssets\All Bars.png")
+            Dim grDest As Graphics = Nothing
             Try
-                Dim grDest As Graphics = Graphics.FromImage(bmpOut)
+                grDest = Graphics.FromImage(bmpOut)
                 For I As Integer = 0 To 14
                     Dim iSpeed As Integer = getCSVFieldI(I, sInstantHistory, ",")
                     ' A missing bar file throws here, the catch drops the remaining bars, and this
@@ -481,12 +482,14 @@ Partial Public Class frmMain
                     Dim iLeft As Integer = bmpOut.Width - ((I + 1) * bmp.Width)
 
                     grDest.DrawImage(bmp, New Point(iLeft, 0))
+                    bmp.Dispose()
 
                     Dim iSpeedAVG As Integer = getCSVFieldI(I, sAverageHistory, ",")
                     ' Average overlays are drawn only for values above zero.
                     If iSpeedAVG > 0 Then
                         Dim bmpAVG As New Bitmap("C:\temp\pinpoint\WindAssets\Bar-AVG-" & iSpeedAVG.ToString & ".png")
                         grDest.DrawImage(bmpAVG, New Point(iLeft, 0))
+                        bmpAVG.Dispose()
                     End If
 
                 Next
@@ -496,6 +499,9 @@ Partial Public Class frmMain
 
             Catch ex As Exception
                 Debug.WriteLine(ex.Message)
+            Finally
+                If grDest IsNot Nothing Then grDest.Dispose()
+                bmpOut.Dispose()
             End Try
 
         End If
@@ -506,8 +512,9 @@ Partial Public Class frmMain
             ' Both graphic styles save to the same sFileName, so when both are enabled the version
             ' 2 image replaces the original one.
             Dim bmpOut As New Bitmap("C:\temp\pinpoint\WindAssets2\Second1-Bar0.png")
+            Dim grDest As Graphics = Nothing
             Try
-                Dim grDest As Graphics = Graphics.FromImage(bmpOut)
+                grDest = Graphics.FromImage(bmpOut)
                 For I As Integer = 1 To 10
                     Dim iSpeed As Integer = getCSVFieldI(CInt(I - 1), sInstantHistory, ",")
 
@@ -519,6 +526,7 @@ Partial Public Class frmMain
                         ' position must be built into its image. Missing layers are skipped
                         ' without error.
                         grDest.DrawImage(bmp, New Point(0, 0))
+                        bmp.Dispose()
                     End If
 
 
@@ -532,6 +540,7 @@ Partial Public Class frmMain
                             ' The number is drawn right after the newest bar, so bar layers 2 to
                             ' 10 are painted over it.
                             grDest.DrawImage(bmpn, New Point(0, 0))
+                            bmpn.Dispose()
                         End If
 
                     End If
@@ -542,6 +551,9 @@ Partial Public Class frmMain
 
             Catch ex As Exception
                 Debug.WriteLine(ex.Message)
+            Finally
+                If grDest IsNot Nothing Then grDest.Dispose()
+                bmpOut.Dispose()
             End Try
 
 
@@ -626,7 +638,9 @@ Partial Public Class frmMain
                 ' The preview loads TestGraphicZ.PNG rather than the rotating file. If the copy or
                 ' load fails, the error is ignored and the previous preview stays.
                 CopyFile(sFile, sCopyFile)
+                Dim imgOld As Image = PictureBox1.Image
                 PictureBox1.Image = LoadImageFromFileNoLocking(sCopyFile)
+                If imgOld IsNot Nothing Then imgOld.Dispose()
             Catch ex As Exception
 
             End Try

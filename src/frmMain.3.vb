@@ -523,11 +523,14 @@ Partial Public Class frmMain
             ' Light i starts at x = i*h, so slot 0 stays empty. With h = 20, light 1 sits at x =
             ' 20 and light 12 at x = 240, so the panel needs at least 13*h of width.
             Dim r As Rectangle = New Rectangle(i * h, 0, h - 2, w - 2)
-            g.FillEllipse(New SolidBrush(c), r)
+            Dim br As New SolidBrush(c)
+            g.FillEllipse(br, r)
+            br.Dispose()
         Next
         g.Dispose()
 
         e.Graphics.DrawImage(obit, New Point(0, 0))
+        obit.Dispose()
     End Sub
     Private Sub panelListen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panelListen.Click
         Dim bNew As Boolean = False
