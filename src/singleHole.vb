@@ -290,7 +290,7 @@ Public Class singleHole
             ElseIf (iDir >= 208 And iDir < 219) Then
                 sCur = "ArrowWiggle_020"
             ElseIf (iDir >= 219 And iDir < 230) Then
-                sCur = "SW_ArrowWiggle_"
+                sCur = "SW_ArrowWiggle"
             ElseIf (iDir >= 230 And iDir < 241) Then
                 sCur = "ArrowWiggle_022"
             ElseIf (iDir >= 241 And iDir < 253) Then
