@@ -93,7 +93,7 @@ Public Class frmTCPverso
     Function SetGlobalValue(iVar As Integer, sVal As String)
         Dim buffer() As Byte
 
-        ' If this open fails, _networkStream stays Nothing, the write below throws, and the send
+        ' If this open fails, the write below throws on the missing or closed stream, and the send
         ' returns False.
         If _tcpClient Is Nothing Then OpenTCPPort()
 
