@@ -837,8 +837,9 @@ Public Class singleBoat
     Private Sub TimerComRead_Tick(sender As System.Object, e As System.EventArgs) Handles TimerComRead.Tick
         Dim sFile As String = _sReadComDataFolder & "\" & txtPort.Text.ToUpper().Replace("COM", "PORT") & ".TXT"
         ' A file that has not been written again since the last read holds no new sentence.
-        If File.GetLastWriteTime(sFile) = _dtLastComRead Then Exit Sub
-        _dtLastComRead = File.GetLastWriteTime(sFile)
+        Dim dtWritten As DateTime = File.GetLastWriteTime(sFile)
+        If dtWritten = _dtLastComRead Then Exit Sub
+        _dtLastComRead = dtWritten
         Dim sNMEA As String = kmtUtils.ReadCompleteFile(sFile)
         If sNMEA <> "" Then NMEA_eNMEAonLaser(sNMEA)
     End Sub
