@@ -22,7 +22,7 @@ Public Class frmTCP
     Private Sub mySave()
         SetConfigSetting("TCPPort", txtPort.Text)
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTCP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         myInit()
     End Sub
 
@@ -35,7 +35,7 @@ Public Class frmTCP
 
         ' A session already listening is ended first, so its port is free for the new listener.
         TimerCheck.Enabled = False
-        CLosedownSession()
+        CloseDownSession()
         _tcpListener = New TcpListener(nPort)
         _tcpListener.Start()
         txtTraffic.Text = ""
@@ -56,7 +56,7 @@ Public Class frmTCP
         Next
 
         If Not bStart Then
-            CLosedownSession()
+            CloseDownSession()
             Exit Sub
         End If
 
@@ -74,7 +74,7 @@ Public Class frmTCP
         mySave()
         StartListening()
     End Sub
-    Private Sub CLosedownSession()
+    Private Sub CloseDownSession()
         Try
             _tcpClient.Close()
         Catch
@@ -191,7 +191,7 @@ Public Class frmTCP
 
         Catch
             TimerCheck.Enabled = False
-            CLosedownSession()
+            CloseDownSession()
         End Try
         ' This runs even when the read fails, so a buffer loaded from the sample file is still
         ' parsed with no client connected.

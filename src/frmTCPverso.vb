@@ -39,10 +39,7 @@ Public Class frmTCPverso
 
     End Sub
 
-    ''' <summary>
-    ''' This handles btnSend, not Button2.
-    ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnSend.Click
+    Private Sub btnSend_Click(sender As Object, e As EventArgs) Handles btnSend.Click
 
         SetGlobalValue(ToInt(txtVar.Text), txtVal.Text)
 
@@ -140,7 +137,7 @@ Public Class frmTCPverso
 
     End Sub
 
-    Private Sub Button2_Click_1(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         txtTraffic.Text = ""
     End Sub
 

@@ -69,7 +69,7 @@ Public Class ClarityTests
         Using first As TcpClient = Accept(_listener), second As TcpClient = Accept(_extraListener), third As TcpClient = Accept(_extraListener)
             clarity.txtVar.Text = "5"
             clarity.txtVal.Text = "abc"
-            CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
+            CallPrivate(clarity, "btnSend_Click", clarity, EventArgs.Empty)
             Assert.Equal("GV5=abc" & Environment.NewLine, Received(first))
             Assert.Equal("GV5=abc" & Environment.NewLine, Received(second))
             Assert.Equal("GV5=abc" & Environment.NewLine, Received(third))
@@ -78,12 +78,12 @@ Public Class ClarityTests
             first.Close()
             For Each sVal As String In {"a", "b"}
                 clarity.txtVal.Text = sVal
-                CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
+                CallPrivate(clarity, "btnSend_Click", clarity, EventArgs.Empty)
                 Pump(0.2)
             Next
             Assert.Contains("Send FAILED", clarity.txtTraffic.Text)
             clarity.txtVal.Text = "c"
-            CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
+            CallPrivate(clarity, "btnSend_Click", clarity, EventArgs.Empty)
             Using again As TcpClient = Accept(_listener)
                 Assert.Equal("GV5=c" & Environment.NewLine, Received(again))
 
@@ -93,7 +93,7 @@ Public Class ClarityTests
             End Using
         End Using
         _extraListener.Stop()
-        CallPrivate(clarity, "Button2_Click_1", clarity, EventArgs.Empty)
+        CallPrivate(clarity, "Button2_Click", clarity, EventArgs.Empty)
         Assert.Equal("", clarity.txtTraffic.Text)
 
         _listener.Stop()
