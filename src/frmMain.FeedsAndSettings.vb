@@ -135,7 +135,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub TimerStart_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerXML.Tick
+    Private Sub TimerXML_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerXML.Tick
         _iTimeSinceRefresh += 1
         ' The threshold is twice the entered interval, so with 5 in txtInterval the main feed is
         ' rebuilt on every 10th tick. An interval of 0 rebuilds it on every tick.
@@ -189,7 +189,7 @@ Partial Public Class frmMain
         ClosePorts()
     End Sub
 
-    Private Sub panelReset_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panelStop.Paint
+    Private Sub panelStop_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panelStop.Paint
 
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class frmMain
     Private Sub SingleMeter1_eStatusChange(ByVal iBoat As Integer, ByVal c As Color) Handles SingleMeter1.eStatusChange, SingleMeter2.eStatusChange, SingleMeter3.eStatusChange, SingleMeter4.eStatusChange, SingleMeter5.eStatusChange, SingleMeter6.eStatusChange, SingleMeter7.eStatusChange, SingleMeter8.eStatusChange, SingleMeter9.eStatusChange, SingleMeter10.eStatusChange, SingleMeter11.eStatusChange, SingleMeter12.eStatusChange
         ' iBoat indexes the array directly, so it must hold slots up to 12. The paint loop reads 1
         ' to 12.
-        _iStatusLights(iBoat) = c
+        _colStatusLights(iBoat) = c
         _bRefreshPanel = True
     End Sub
 
@@ -514,12 +514,12 @@ Partial Public Class frmMain
         ' a circle h-2 across.
         Dim w As Integer = panelStatus.Height
         ' Drawing into a bitmap and then copying it to the panel paints the lights in one step.
-        Dim obit As New Bitmap(panelStatus.Width, panelStatus.Height)
+        Dim bmp As New Bitmap(panelStatus.Width, panelStatus.Height)
         Dim g As Graphics
-        g = Graphics.FromImage(obit)
+        g = Graphics.FromImage(bmp)
 
         For i As Integer = 1 To 12
-            Dim c As Color = _iStatusLights(i)
+            Dim c As Color = _colStatusLights(i)
             ' Light i starts at x = i*h, so slot 0 stays empty. With h = 20, light 1 sits at x =
             ' 20 and light 12 at x = 240, so the panel needs at least 13*h of width.
             Dim r As Rectangle = New Rectangle(i * h, 0, h - 2, w - 2)
@@ -529,8 +529,8 @@ Partial Public Class frmMain
         Next
         g.Dispose()
 
-        e.Graphics.DrawImage(obit, New Point(0, 0))
-        obit.Dispose()
+        e.Graphics.DrawImage(bmp, New Point(0, 0))
+        bmp.Dispose()
     End Sub
     Private Sub panelListen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panelListen.Click
         Dim bNew As Boolean = False
@@ -605,7 +605,7 @@ Partial Public Class frmMain
     Private Sub chkLog_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLog.CheckedChanged
 
     End Sub
-    Private Sub TextBox2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGraphLower.Leave
+    Private Sub txtGraphLower_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGraphLower.Leave
 
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class frmMain
 
     Dim _iTimeSinceRefresh As Integer = 0
     Dim _colHighlightColor As Color = Color.Black
-    Dim _iStatusLights(32) As Color
+    Dim _colStatusLights(32) As Color
     Dim _bRefreshPanel As Boolean = False
     Dim _iActiveHole As Integer = 1
 
@@ -297,7 +297,7 @@ Partial Public Class frmMain
 
         ' Entries 31 and 32 keep the default Color value.
         For I As Integer = 0 To 30
-            _iStatusLights(I) = Color.LightGray
+            _colStatusLights(I) = Color.LightGray
         Next
 
     End Sub
@@ -516,7 +516,7 @@ Partial Public Class frmMain
             Try
                 grDest = Graphics.FromImage(bmpOut)
                 For I As Integer = 1 To 10
-                    Dim iSpeed As Integer = getCSVFieldI(CInt(I - 1), sInstantHistory, ",")
+                    Dim iSpeed As Integer = getCSVFieldI(I - 1, sInstantHistory, ",")
 
                     Dim sImageFile As String = "C:\temp\pinpoint\WindAssets2\Second" & I & "-Bar" & iSpeed.ToString & ".png"
                     If System.IO.File.Exists(sImageFile) Then
@@ -652,7 +652,7 @@ Partial Public Class frmMain
 
         ' ToString("0") rounds halves away from zero, so 12.5 is written as 13.
         sbXML &= "    <SPEED>" & dSpeed.ToString("0") & "</SPEED>" & Environment.NewLine
-        sbXML &= "    <DIRECTION>" & dDir.ToString("0").ToString & "</DIRECTION>" & Environment.NewLine
+        sbXML &= "    <DIRECTION>" & dDir.ToString("0") & "</DIRECTION>" & Environment.NewLine
         sbXML &= "    <GRAPHIC>" & sFile & "</GRAPHIC>" & Environment.NewLine
         ' The limits are labels only, such as "40MPH". They come from the settings loaded at
         ' startup.
@@ -682,30 +682,30 @@ Partial Public Class frmMain
 
     Private Sub SendHoleUpdatesOut(sHoleID As String, singleHoleObj As singleHole)
 
-        Dim sAvgSpeed As String = "", sIActualSpeed As String = "", sIAvgSpeed As String = "", sDir As String = ""
-        Dim sAvgSpeedColor As String = "", sActualSpeedColor As String = "", sIAvgSpeedColor As String = "", sDirColor As String = ""
-        Dim sActualFixed As String = "", sActive As String = "", sGraph As String = "", sActualFixedColor As String = ""
+        Dim sHoleNum As String = "", sHoleSuffix As String = "", sWindSpeed As String = "", sActualYard As String = ""
+        Dim sArrowCell As String = "", sLRDir As String = "", sLRDist As String = "", sOffset As String = ""
+        Dim sNewYard As String = "", sWindSpeedLOWER As String = "", sWindBearingLOWER As String = "", sWindDir As String = ""
 
-        Dim dActive As Double = singleHoleObj.getAllLatest(sAvgSpeed, sIActualSpeed, sIAvgSpeed, sDir, sActualFixed,
-                                                           sAvgSpeedColor, sActualSpeedColor, sIAvgSpeedColor, sDirColor, sActive,
-                                                           sGraph, sActualFixedColor)
+        singleHoleObj.getAllLatest(sHoleNum, sHoleSuffix, sWindSpeed, sActualYard, sNewYard,
+                                   sArrowCell, sLRDir, sLRDist, sOffset, sWindSpeedLOWER,
+                                   sWindBearingLOWER, sWindDir)
         If _frmClarity Is Nothing Then Exit Sub
         If chkClarityEnabled.Checked Then
             ' Empty values are not sent, so Clarity keeps its previous value for that slot. Every
             ' hole object writes to the same slots 1001 to 1016.
-            If sAvgSpeed <> "" Then _frmClarity.SetGlobalValue(1001, sAvgSpeed)
-            If sIActualSpeed <> "" Then _frmClarity.SetGlobalValue(1002, sIActualSpeed)
-            If sIAvgSpeed <> "" Then _frmClarity.SetGlobalValue(1003, sIAvgSpeed)
-            If sDir <> "" Then _frmClarity.SetGlobalValue(1007, sDir)
+            If sHoleNum <> "" Then _frmClarity.SetGlobalValue(1001, sHoleNum)
+            If sHoleSuffix <> "" Then _frmClarity.SetGlobalValue(1002, sHoleSuffix)
+            If sWindSpeed <> "" Then _frmClarity.SetGlobalValue(1003, sWindSpeed)
+            If sActualYard <> "" Then _frmClarity.SetGlobalValue(1007, sActualYard)
 
-            If sActualFixed <> "" Then _frmClarity.SetGlobalValue(1009, sActualFixed)
-            If sAvgSpeedColor <> "" Then _frmClarity.SetGlobalValue(1010, sAvgSpeedColor)
-            If sActualSpeedColor <> "" Then _frmClarity.SetGlobalValue(1011, sActualSpeedColor)
-            If sIAvgSpeedColor <> "" Then _frmClarity.SetGlobalValue(1012, sIAvgSpeedColor)
-            If sDirColor <> "" Then _frmClarity.SetGlobalValue(1013, sDirColor)
-            If sGraph <> "" Then _frmClarity.SetGlobalValue(1014, sGraph)
-            If sActive <> "" Then _frmClarity.SetGlobalValue(1015, sActive)
-            If sActualFixedColor <> "" Then _frmClarity.SetGlobalValue(1016, sActualFixedColor)
+            If sNewYard <> "" Then _frmClarity.SetGlobalValue(1009, sNewYard)
+            If sArrowCell <> "" Then _frmClarity.SetGlobalValue(1010, sArrowCell)
+            If sLRDir <> "" Then _frmClarity.SetGlobalValue(1011, sLRDir)
+            If sLRDist <> "" Then _frmClarity.SetGlobalValue(1012, sLRDist)
+            If sOffset <> "" Then _frmClarity.SetGlobalValue(1013, sOffset)
+            If sWindBearingLOWER <> "" Then _frmClarity.SetGlobalValue(1014, sWindBearingLOWER)
+            If sWindSpeedLOWER <> "" Then _frmClarity.SetGlobalValue(1015, sWindSpeedLOWER)
+            If sWindDir <> "" Then _frmClarity.SetGlobalValue(1016, sWindDir)
         End If
 
     End Sub

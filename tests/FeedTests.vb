@@ -31,7 +31,7 @@ Public Class FeedTests
     Public Sub StatusLightsShowEachMetersLastColour()
         Dim frm = StartClean(_sFolder)
         Feed(frm.SingleMeter2, ">Q,90,5,P,Chk,Chk")
-        Dim lights() As Color = CType(GetPrivate(frm, "_iStatusLights"), Color())
+        Dim lights() As Color = CType(GetPrivate(frm, "_colStatusLights"), Color())
         Assert.Equal(Color.Green, lights(2))
         Assert.Equal(Color.LightGray, lights(3))
         Dim h As Integer = frm.panelStatus.Height

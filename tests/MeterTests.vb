@@ -4,7 +4,7 @@ Public Class MeterTests
     Private ReadOnly _sFolder As String = NewFolder()
 
     Private Shared Function Light(frm As evneLix.frmMain, iMeter As Integer) As Color
-        Return CType(GetPrivate(frm, "_iStatusLights"), Color())(iMeter)
+        Return CType(GetPrivate(frm, "_colStatusLights"), Color())(iMeter)
     End Function
 
     <Fact>
