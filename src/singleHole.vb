@@ -132,10 +132,10 @@ Public Class singleHole
 
         Dim iWCY As Integer = kmtUtils.ToInt(txtWCY.Text)
 
-        Dim dAdjst As Integer = 0
+        Dim iAdjust As Integer = 0
         Dim irWind As Integer = 0
         Dim sLR As String = ""
-        Dim irLRYardage As Integer = 0
+        Dim iLRYardage As Integer = 0
 
 
         ' If several rows match, the last one wins. If none matches, the adjustment stays 0.
@@ -145,10 +145,9 @@ Public Class singleHole
             If yRow = 0 Then Exit While
             If yRow = _iMasterWindDir Then
                 If iSpeed = 0 Then
-                    dAdjst = 0
+                    iAdjust = 0
                 Else
-                    Dim iYCol As Integer = iSpeed
-                    dAdjst = _iWindCorrectionArray(irWind, iYCol)
+                    iAdjust = _iWindCorrectionArray(irWind, iSpeed)
                 End If
             End If
             irWind += 1
@@ -162,10 +161,9 @@ Public Class singleHole
             If yRow = 0 Then Exit While
             If yRow = _iMasterWindDir Then
                 If iSpeed = 0 Then
-                    irLRYardage = 0
+                    iLRYardage = 0
                 Else
-                    Dim iYCol As Integer = iSpeed
-                    irLRYardage = _iWindCorrectionArrayLR(irWind, iYCol)
+                    iLRYardage = _iWindCorrectionArrayLR(irWind, iSpeed)
                 End If
             End If
             irWind += 1
@@ -174,29 +172,29 @@ Public Class singleHole
         ' handle LEFT or RIGHT
         If (_bLeftPos = True) Then
             sLR = "LEFT"
-            If irLRYardage < 0 Then sLR = "RIGHT"
+            If iLRYardage < 0 Then sLR = "RIGHT"
         Else
             sLR = "RIGHT"
-            If irLRYardage < 0 Then sLR = "LEFT"
+            If iLRYardage < 0 Then sLR = "LEFT"
         End If
-        If (irLRYardage < 0) Then irLRYardage = -1 * irLRYardage
+        If (iLRYardage < 0) Then iLRYardage = -1 * iLRYardage
 
         ' These are cached for getAllLatest.
-        _sNewYardage = (iWCY + dAdjst).ToString()
+        _sNewYardage = (iWCY + iAdjust).ToString()
         _sLRDir = sLR
-        _sLRDIST = irLRYardage.ToString()
+        _sLRDIST = iLRYardage.ToString()
 
         ' This fragment is placed inside GetXML's HOLEA block. When the yardage or the meter is
         ' empty, the block has none of these elements.
         sRes &= "    <WINDCALCDIRECTION>" & _iMasterWindDir.ToString() & "</WINDCALCDIRECTION>" & Environment.NewLine
-        sRes &= "    <ACTUAL-YARDAGE>" & txtWCY.Text.ToString() & "</ACTUAL-YARDAGE>" & Environment.NewLine
-        sRes &= "    <ADJUSTMENT>" & dAdjst.ToString() & "</ADJUSTMENT>" & Environment.NewLine
-        sRes &= "    <NEW-YARDAGE>" & (iWCY + dAdjst).ToString() & "</NEW-YARDAGE>" & Environment.NewLine
+        sRes &= "    <ACTUAL-YARDAGE>" & txtWCY.Text & "</ACTUAL-YARDAGE>" & Environment.NewLine
+        sRes &= "    <ADJUSTMENT>" & iAdjust.ToString() & "</ADJUSTMENT>" & Environment.NewLine
+        sRes &= "    <NEW-YARDAGE>" & (iWCY + iAdjust).ToString() & "</NEW-YARDAGE>" & Environment.NewLine
         sRes &= "    <LRDIR>" & sLR & "</LRDIR>" & Environment.NewLine
-        sRes &= "    <LRDIST>" & irLRYardage.ToString() & "</LRDIST>" & Environment.NewLine
+        sRes &= "    <LRDIST>" & iLRYardage.ToString() & "</LRDIST>" & Environment.NewLine
 
-        lblRelYards.Text = (iWCY + dAdjst).ToString()
-        lblRelYardsLR.Text = irLRYardage.ToString() & sLR
+        lblRelYards.Text = (iWCY + iAdjust).ToString()
+        lblRelYardsLR.Text = iLRYardage.ToString() & sLR
         Return sRes
     End Function
 
@@ -336,7 +334,7 @@ Public Class singleHole
         sHoleSuffix = txtHoleSuffix.Text
         sNewYard = _sNewYardage
         sWindSpeed = _dWindSpeed.ToString("0")
-        sActualYard = txtWCY.Text.ToString()
+        sActualYard = txtWCY.Text
         sArrowCell = _sImageFileCELL
         sLRDir = _sLRDir
         sLRDist = _sLRDIST
@@ -411,11 +409,11 @@ Public Class singleHole
 
     End Sub
 
-    Private Sub TextBox1_LostFocus(sender As Object, e As System.EventArgs) Handles txtHoleSuffix.LostFocus
+    Private Sub txtHoleSuffix_LostFocus(sender As Object, e As System.EventArgs) Handles txtHoleSuffix.LostFocus
         SetHoleSpecificSetting("HOLESUFFIX", txtHoleSuffix.Text)
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtHoleSuffix.TextChanged
+    Private Sub txtHoleSuffix_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtHoleSuffix.TextChanged
 
     End Sub
 

@@ -76,7 +76,7 @@ Public Class HoleTests
         hole.txtHoleOffset.Text = "45"
         CallPrivate(hole, "txtHoleOffset_LostFocus", hole, EventArgs.Empty)
         hole.txtHoleSuffix.Text = "th"
-        CallPrivate(hole, "TextBox1_LostFocus", hole, EventArgs.Empty)
+        CallPrivate(hole, "txtHoleSuffix_LostFocus", hole, EventArgs.Empty)
         hole.cboAnimationType.SelectedIndex = 2
         frm.Close()
 
