@@ -31,7 +31,7 @@ Public Class singleBoat
     Private _sReadComDataFolder As String = ""
     Private _sWriteComDataFolder As String = ""
     Private _dHrMaxSpeed As Double = 0
-    Private _dHrMaxSpeedBrg = -1
+    Private _dHrMaxSpeedBrg As Double = -1
     Private _dtHrMaxTime As DateTime
     Private _dHrMinSpeed As Double = 0
     Private _dHrMinSpeedBrg As Double = -1
@@ -165,7 +165,6 @@ Public Class singleBoat
     End Function
 
     Private Function DecideGraphVal(dSpeed As Double) As Integer
-        Static iHistorySecs As Integer = 3
         Dim dSpeedRange As Double = (_dGraphUpper - _dGraphLower) / _dNumSegments
         If dSpeed < _dGraphLower Then Return 0
         Dim dRange As Double = (dSpeed - _dGraphLower) / dSpeedRange
@@ -182,13 +181,9 @@ Public Class singleBoat
         For Each iSpeed As Single In lst5minuteHistory
             dTotal += iSpeed
         Next
-        Dim dAvgTotal As Single = dTotal / lst5minuteHistory.Count
-        Return dAvgTotal
+        Return dTotal / lst5minuteHistory.Count
     End Function
     Private Sub AddToChartHistory(dSpeed As Double)
-        Static dLastSecond As Integer = -1
-
-        dLastSecond = DateTime.Now.Second
         ' The value is added before averaging, so the list is never empty when Calc5minAverage
         ' divides by its count.
         lst5minuteHistory.Add(dSpeed)
@@ -207,8 +202,8 @@ Public Class singleBoat
         If lst5minuteHistory.Count > 300 Then lst5minuteHistory.RemoveAt(0)
         Debug.WriteLine(_sChartPos)
     End Sub
-    Public Function GetChartHistory(ByRef sInstantistory As String, ByRef sAverageHistory As String) As String
-        sInstantistory = _sChartPos
+    Public Function GetChartHistory(ByRef sInstantHistory As String, ByRef sAverageHistory As String) As String
+        sInstantHistory = _sChartPos
         sAverageHistory = _sAveragePos
         Return "OK"
     End Function
@@ -489,7 +484,7 @@ Public Class singleBoat
         If TimerAgeCounter.Enabled Then MsgBox("Application Restart Required")
     End Sub
 
-    Private Sub txtStroke_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPort.TextChanged
+    Private Sub txtPort_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtPort.TextChanged
 
     End Sub
 
@@ -498,12 +493,10 @@ Public Class singleBoat
     End Sub
     Private Sub lnkTest_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkTest.LinkClicked
         Static dVal As Double = 3
-        Dim r = New Random
-        Dim dSpeed As Double = CDbl(r.Next(50, 300)) / 10
 
         ' Test speeds step 3, 4, … 25 and then wrap back to 3, sent in the "P" unit at bearing
         ' 358.
-        dSpeed = dVal
+        Dim dSpeed As Double = dVal
         dVal += 1
         If dVal > 25 Then dVal = 3
 
