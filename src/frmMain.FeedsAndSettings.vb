@@ -4,8 +4,6 @@ Imports PelritoNmeaGPS
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
     Sub RefreshXML(ByVal iFormat As Integer)
         ' The combo index is zero-based, so index 0 means one meter. With no selection (-1) the
         ' count is 0 and no meter is written or sent.
