@@ -163,6 +163,11 @@ Public Class singleBoat
     Private Function mkLogFileNameHourLimits() As String
         Return _sLogFolder & "\" & txtTeamName.Text & "-" & kmtUtils.ShortReadableDate(DateTime.Now) & "-Hour.TXT"
     End Function
+    ' "X.TXT" becomes "Xmax.TXT", so the maximum survives a restart while mkLogFileName still gives
+    ' the same name.
+    Private Function mkLogFileNameMax() As String
+        Return mkLogFileName().Replace(".TXT", "max.TXT")
+    End Function
 
     Private Function DecideGraphVal(dSpeed As Double) As Integer
         Dim dSpeedRange As Double = (_dGraphUpper - _dGraphLower) / _dNumSegments
@@ -274,7 +279,7 @@ Public Class singleBoat
         Dim dSpeed As Double = kmtUtils.ToDouble(sSpeed)
 
         ' The maximum is kept per day, so a day with no max file yet starts again from 0.
-        If Not File.Exists(mkLogFileName().Replace(".TXT", "max.TXT")) Then _dMaxSpeed = 0
+        If Not File.Exists(mkLogFileNameMax()) Then _dMaxSpeed = 0
         If dSpeed > _dMaxSpeed Then
             _dMaxSpeed = dSpeed
             lblMaxSpd.Text = _dMaxSpeed.ToString("0")
@@ -398,14 +403,12 @@ Public Class singleBoat
 
     End Sub
     Private Sub StoreMax(dSpeed As Double)
-        ' "X.TXT" becomes "Xmax.TXT". RestoreMax reads the same name, so the maximum survives a
-        ' restart while mkLogFileName still gives the same name.
-        Dim sFile As String = mkLogFileName().Replace(".TXT", "max.TXT")
+        Dim sFile As String = mkLogFileNameMax()
         kmtUtils.WriteCompleteFile(sFile, dSpeed.ToString("0"))
     End Sub
 
     Private Sub RestoreMax()
-        Dim sFile As String = mkLogFileName().Replace(".TXT", "max.TXT")
+        Dim sFile As String = mkLogFileNameMax()
         If Not File.Exists(sFile) Then Exit Sub
         Dim sMax As String = kmtUtils.ReadCompleteFile(sFile)
         If sMax = "" Then Exit Sub
